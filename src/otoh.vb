@@ -131,7 +131,7 @@ Module otoh
         x = m.Split("-")
         Dim i As Integer
         i = UBound(x)
-        If i = 6 And x(3) = "5B" Then
+        If i = 6 AndAlso x(3) = "5B" Then
 
             ' A first digit of 8 or more is a sign flag. The code takes 8 off that digit and
             ' negates the result, so "80" and "64" give 100, returned as -1.00.
@@ -196,7 +196,7 @@ Module otoh
         x = m.Split("-")
         Dim i As Integer
         i = UBound(x)  '返回右边界  
-        If i = 6 And x(3) = "5B" Then
+        If i = 6 AndAlso x(3) = "5B" Then
             s = hectodoc(Trim(x(4) + x(5)))
             ' Values 1 to 9000 are downward angles and come back negative, so 4500 gives -45.00.
             ' Values 27000 to 36000 count back from 360, so 33000 gives 30.00. Any other value
