@@ -406,9 +406,10 @@ Public Class commptzpd
         tex.Text = msg
     End Sub
     Public Sub chuizhidy51(ByVal camid As Integer, jiaodu As Double, comm As System.IO.Ports.SerialPort, tex As TextBox)
+        Dim msg As String
         Dim low As Integer
         Dim high As Integer
-        Dim wr(7) As Byte
+        Dim wr(6) As Byte
 
         If (jiaodu >= 0) Then
             ' This head takes a positive tilt as 360 minus the angle and a negative tilt as its
@@ -430,6 +431,8 @@ Public Class commptzpd
         wr(5) = low
         wr(6) = (camid + &H4D + high + low) Mod 256
         comm.Write(wr, 0, 7)
+        msg = BitConverter.ToString(wr)
+        tex.Text = msg
     End Sub
 
     '设置定位 VT-200

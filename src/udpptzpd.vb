@@ -493,7 +493,7 @@ Public Class udpptzpd
     Sub chuizhidy51(ByVal camid As Integer, ByVal jiaodu As Double, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '垂直定位
         Dim hbiao As Integer
         Dim lbiao As Integer
-        Dim mingdata() As Byte = New Byte(7) {}
+        Dim mingdata() As Byte = New Byte(6) {}
         '编码
         If jiaodu >= 0 Then
             ' This head counts upward angles back from 360 and sends downward angles as plain
@@ -515,7 +515,9 @@ Public Class udpptzpd
         mingdata(5) = lbiao
         mingdata(6) = (camid + 77 + hbiao + lbiao) Mod 256
         comm.Send(mingdata)
-
+        Dim msg As String
+        msg = BitConverter.ToString(mingdata)
+        tex.Text = msg
     End Sub
 
 

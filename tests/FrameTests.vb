@@ -37,4 +37,13 @@ Public Class FrameTests
                 Assert.Equal("FF-01-00-4D-11-94-F3", head.Sent(ptz, "chuizhidy51", 1, -45.0))
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Se51TiltPositioningSendsAndShowsSevenBytes()
+        Head.OverBothLinks(New commptzpd, New udpptzpd,
+            Sub(head, ptz)
+                ' An upward tilt counts back from 360: +30 is sent as 33000 = 80 E8.
+                Assert.Equal("FF-01-00-4D-80-E8-B6", head.Sent(ptz, "chuizhidy51", 1, 30.0))
+            End Sub)
+    End Sub
 End Class
