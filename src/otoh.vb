@@ -18,7 +18,7 @@ Module otoh
     ''' 8000. Only 0-9 and uppercase A-F are matched, and an empty string gives 0.
     ''' </summary>
     Public Function hectodoc(ByVal opt As String) As Double '十六进制转换十进制
-        Dim i, j, k As Integer
+        Dim i, j As Integer
         Dim m As Double
         Dim tmp As String
 
@@ -69,11 +69,9 @@ Module otoh
         ' caller. And evaluates x(3) even when the reply has fewer than four fields.
         On Error Resume Next
         Dim x() As String
-        Dim m As String
         Dim i As Integer
         Dim b As Double
-        m = returnv
-        x = m.Split("-")
+        x = returnv.Split("-")
         i = UBound(x) '返回右边界  
         ' Accepts only a seven-field reply whose fourth field is "59".
         If i = 6 And x(3) = "59" Then
@@ -99,11 +97,9 @@ Module otoh
     Public Function jtjisuan60(ByVal mbox As TextBox) As Double
         On Error Resume Next
         Dim x() As String
-        Dim m As String, n As String
         Dim i As Integer
         Dim b As Double
-        m = returnv
-        x = m.Split("-")
+        x = returnv.Split("-")
         i = UBound(x) '返回右边界  
         ' Decodes the same way as shpjisuan60, but for a reply whose fourth field is "5D".
         If i = 6 And x(3) = "5D" Then
@@ -122,13 +118,10 @@ Module otoh
     '60车载计算绝对码值
     Public Function chzjisuan60(ByVal mbox As TextBox) As Double
         On Error Resume Next
-        Dim aa As String = returnv
         Dim x() As String
-        Dim m As String, n As String
         Dim b As Double
-        m = returnv
         Dim s As Double
-        x = m.Split("-")
+        x = returnv.Split("-")
         Dim i As Integer
         i = UBound(x)
         If i = 6 AndAlso x(3) = "5B" Then
@@ -163,12 +156,9 @@ Module otoh
     Public Function shpjisuan51(ByVal mbox As TextBox) As Double
         On Error Resume Next
         Dim x() As String
-        Dim m As String
         Dim i As Integer
         Dim b As Double
-        Dim s As Double
-        m = returnv
-        x = m.Split("-")
+        x = returnv.Split("-")
         i = UBound(x) '返回右边界  
         If i = 6 And x(3) = "59" Then
 
@@ -188,12 +178,10 @@ Module otoh
     '51车载水平计算绝对码值
     Public Function chzjisuan51(ByVal mbox As TextBox) As Double
         On Error Resume Next
-        Dim m As String
         Dim x() As String
         Dim b As Double
-        m = returnv
         Dim s As Double
-        x = m.Split("-")
+        x = returnv.Split("-")
         Dim i As Integer
         i = UBound(x)  '返回右边界  
         If i = 6 AndAlso x(3) = "5B" Then
