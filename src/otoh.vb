@@ -17,7 +17,7 @@ Module otoh
     ''' Reads opt as hex digits, most significant first, so "1F40" gives 4096 + 15*256 + 4*16 =
     ''' 8000. Only 0-9 and uppercase A-F are matched, and an empty string gives 0.
     ''' </summary>
-    Public Function hectodoc(ByVal opt As String) As Double '十六进制转换十进制
+    Public Function hextodec(ByVal opt As String) As Double '十六进制转换十进制
         Dim i, j As Integer
         Dim m As Double
         Dim tmp As String
@@ -78,7 +78,7 @@ Module otoh
 
             ' Fields 4 and 5 form a 16-bit value in hundredths of a degree: "1F" and "40" give
             ' 8000, returned as 80.00.
-            b = Format(hectodoc(Trim(x(4) + x(5))) / 100, "0.00")
+            b = Format(hextodec(Trim(x(4) + x(5))) / 100, "0.00")
 
             mbox.Text = returnv
             returnv = ""
@@ -103,7 +103,7 @@ Module otoh
         i = UBound(x) '返回右边界  
         ' Decodes the same way as shpjisuan60, but for a reply whose fourth field is "5D".
         If i = 6 And x(3) = "5D" Then
-            b = Format(hectodoc(Trim(x(4) + x(5))) / 100, "0.00")
+            b = Format(hextodec(Trim(x(4) + x(5))) / 100, "0.00")
 
             mbox.Text = returnv
             returnv = ""
@@ -128,8 +128,8 @@ Module otoh
 
             ' A first digit of 8 or more is a sign flag. The code takes 8 off that digit and
             ' negates the result, so "80" and "64" give 100, returned as -1.00.
-            If hectodoc(Mid(x(4), 1, 1)) >= 8 Then
-                s = hectodoc(Trim((hectodoc(Mid(x(4), 1, 1)) - 8) & Mid(x(4), 2, 1) & x(5)))
+            If hextodec(Mid(x(4), 1, 1)) >= 8 Then
+                s = hextodec(Trim((hextodec(Mid(x(4), 1, 1)) - 8) & Mid(x(4), 2, 1) & x(5)))
                 b = Format(-s / 100, "0.00")
 
                 mbox.Text = returnv
@@ -137,8 +137,8 @@ Module otoh
             End If
 
             ' Tests the same digit again, so exactly one of the two branches runs.
-            If hectodoc(Mid(x(4), 1, 1)) < 8 Then
-                s = hectodoc(Trim(x(4) + x(5)))
+            If hextodec(Mid(x(4), 1, 1)) < 8 Then
+                s = hextodec(Trim(x(4) + x(5)))
                 b = Format(s / 100, "0.00")
                 mbox.Text = returnv
                 returnv = ""
@@ -162,7 +162,7 @@ Module otoh
         i = UBound(x) '返回右边界  
         If i = 6 And x(3) = "59" Then
 
-            b = Format(hectodoc(Trim(x(4) + x(5))) / 100, "0.00")
+            b = Format(hextodec(Trim(x(4) + x(5))) / 100, "0.00")
 
             mbox.Text = returnv
             returnv = ""
@@ -185,7 +185,7 @@ Module otoh
         Dim i As Integer
         i = UBound(x)  '返回右边界  
         If i = 6 AndAlso x(3) = "5B" Then
-            s = hectodoc(Trim(x(4) + x(5)))
+            s = hextodec(Trim(x(4) + x(5)))
             ' Values 1 to 9000 are downward angles and come back negative, so 4500 gives -45.00.
             ' Values 27000 to 36000 count back from 360, so 33000 gives 30.00. Any other value
             ' leaves b at 0 and leaves returnv as it was.
@@ -211,12 +211,12 @@ Module otoh
     End Function
 
     ''' <summary>
-    ''' Waits miao milliseconds while pumping window messages. The form stays responsive, and its
+    ''' Waits haomiao milliseconds while pumping window messages. The form stays responsive, and its
     ''' event handlers can run during the wait.
     ''' </summary>
-    Public Sub yanshi(ByVal miao As Integer) '延时
+    Public Sub yanshi(ByVal haomiao As Integer) '延时
         Dim st As Double = timeGetTime
-        While timeGetTime < st + miao
+        While timeGetTime < st + haomiao
             My.Application.DoEvents()
         End While
     End Sub
