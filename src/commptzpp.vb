@@ -14,8 +14,8 @@ Public Class commptzpp
         Dim TempBytes(7) As Byte
         TempBytes(0) = &HA0
         ' The address byte is camid minus one, so camid must be 1 to 256. Zero or anything above
-        ' 256 makes CByte throw OverflowException before anything is written.
-        TempBytes(1) = CByte(camid - 1)
+        ' 256 makes the narrowing to Byte throw OverflowException before anything is written.
+        TempBytes(1) = camid - 1
         TempBytes(2) = &H0
         TempBytes(3) = &H0
         TempBytes(4) = &H0
@@ -23,7 +23,7 @@ Public Class commptzpp
         TempBytes(6) = &HAF
         ' &HA0 Xor &HAF is &HF, so this XOR covers both fixed bytes and byte 7 equals the XOR of
         ' bytes 0 to 6. With camid 1 the frame is A0-00-00-00-00-00-AF-0F.
-        TempBytes(7) = CByte(camid - 1) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -33,7 +33,7 @@ Public Class commptzpp
     Sub shang(ByVal camid As Integer, ByVal vt As Integer, ByVal comm As SerialPort, ByVal tex As TextBox)
         Dim TempBytes(7) As Byte
         TempBytes(0) = &HA0
-        TempBytes(1) = CByte(camid - 1)
+        TempBytes(1) = camid - 1
         TempBytes(2) = &H0
         TempBytes(3) = &H8
         TempBytes(4) = &H0
@@ -43,7 +43,7 @@ Public Class commptzpp
         TempBytes(6) = &HAF
         ' A change to byte 3, 4 or 5 has to be repeated here, or the checksum stops matching the
         ' frame. For example, camid 2 with vt &H20 gives &H01 Xor &H08 Xor &H20 Xor &HF = &H26.
-        TempBytes(7) = CByte(camid - 1) Xor &H8 Xor CByte(vt) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H8 Xor vt Xor &HF
         Dim str As String
         ' The frame is written before the text box is updated. If Write throws, for example
         ' because the port is not open, the box keeps showing the previous frame.
@@ -57,13 +57,13 @@ Public Class commptzpp
     Sub xia(ByVal camid As Integer, ByVal vt As Integer, ByVal comm As SerialPort, ByVal tex As TextBox)
         Dim TempBytes(7) As Byte
         TempBytes(0) = &HA0
-        TempBytes(1) = CByte(camid - 1)
+        TempBytes(1) = camid - 1
         TempBytes(2) = &H0
         TempBytes(3) = &H10
         TempBytes(4) = &H0
         TempBytes(5) = vt
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H10 Xor CByte(vt) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H10 Xor vt Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -73,13 +73,13 @@ Public Class commptzpp
     Sub zuo(ByVal camid As Integer, ByVal vp As Integer, ByVal comm As SerialPort, ByVal tex As TextBox)
         Dim TempBytes(7) As Byte
         TempBytes(0) = &HA0
-        TempBytes(1) = CByte(camid - 1)
+        TempBytes(1) = camid - 1
         TempBytes(2) = &H0
         TempBytes(3) = &H4
         TempBytes(4) = vp
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H4 Xor CByte(vp) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H4 Xor vp Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -95,7 +95,7 @@ Public Class commptzpp
         TempBytes(4) = vp
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H2 Xor CByte(vp) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H2 Xor vp Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -115,7 +115,7 @@ Public Class commptzpp
         TempBytes(6) = &HAF
         ' Both speed bytes go into the checksum. XOR order does not matter, so vt before vp gives
         ' the same byte.
-        TempBytes(7) = CByte(camid - 1) Xor &HC Xor CByte(vt) Xor CByte(vp) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &HC Xor vt Xor vp Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -131,7 +131,7 @@ Public Class commptzpp
         TempBytes(4) = vp
         TempBytes(5) = vt
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H14 Xor CByte(vt) Xor CByte(vp) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H14 Xor vt Xor vp Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -148,7 +148,7 @@ Public Class commptzpp
         TempBytes(4) = vp
         TempBytes(5) = vt
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &HA Xor CByte(vt) Xor CByte(vp) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &HA Xor vt Xor vp Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -164,7 +164,7 @@ Public Class commptzpp
         TempBytes(4) = vp
         TempBytes(5) = vt
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H12 Xor CByte(vt) Xor CByte(vp) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H12 Xor vt Xor vp Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -181,7 +181,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H20 Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H20 Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -198,7 +198,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H40 Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H40 Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -219,7 +219,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H2 Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H2 Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -236,7 +236,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H1 Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H1 Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -252,7 +252,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H4 Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H4 Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -268,7 +268,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = &H0
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H8 Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H8 Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -288,7 +288,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = biaohao
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H7 Xor CByte(biaohao) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H7 Xor biaohao Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -304,7 +304,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = biaohao
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H3 Xor CByte(biaohao) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H3 Xor biaohao Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -320,7 +320,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = biaohao
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H5 Xor CByte(biaohao) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H5 Xor biaohao Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -340,7 +340,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = kaiguanhao
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &H9 Xor CByte(kaiguanhao) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &H9 Xor kaiguanhao Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)
@@ -357,7 +357,7 @@ Public Class commptzpp
         TempBytes(4) = &H0
         TempBytes(5) = kaiguanhao
         TempBytes(6) = &HAF
-        TempBytes(7) = CByte(camid - 1) Xor &HB Xor CByte(kaiguanhao) Xor &HF
+        TempBytes(7) = (camid - 1) Xor &HB Xor kaiguanhao Xor &HF
         Dim str As String
         comm.Write(TempBytes, 0, 8)
         str = BitConverter.ToString(TempBytes)

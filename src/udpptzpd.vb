@@ -8,7 +8,7 @@ Public Class udpptzpd
     Sub tingzhi(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox)  '停止转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 0
         mingdata(4) = 0
@@ -25,7 +25,7 @@ Public Class udpptzpd
     Sub shang(ByVal camid As Integer, ByVal vt As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向上转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 8
         mingdata(4) = 0
@@ -43,7 +43,7 @@ Public Class udpptzpd
     Sub xia(ByVal camid As Integer, ByVal vt As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向下转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 16
         mingdata(4) = 0
@@ -58,7 +58,7 @@ Public Class udpptzpd
     Sub zuo(ByVal camid As Integer, ByVal vp As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向左转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 4
         ' Pan speed goes in byte 4 and tilt speed in byte 5. For a single-axis move, the unused
@@ -75,7 +75,7 @@ Public Class udpptzpd
     Sub you(ByVal camid As Integer, ByVal vp As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向右转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 2
         mingdata(4) = vp
@@ -93,7 +93,7 @@ Public Class udpptzpd
     Sub czuoshang(ByVal camid As Integer, ByVal vp As Integer, ByVal vt As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向左上转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         ' Each diagonal code is the sum of two single-direction codes: 12 = up 8 + left 4, 20 =
         ' down 16 + left 4, 10 = up 8 + right 2, and 18 = down 16 + right 2.
@@ -110,7 +110,7 @@ Public Class udpptzpd
     Sub czuoxia(ByVal camid As Integer, ByVal vp As Integer, ByVal vt As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向左下转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 20
         mingdata(4) = vp
@@ -125,7 +125,7 @@ Public Class udpptzpd
     Sub cyoushang(ByVal camid As Integer, ByVal vp As Integer, ByVal vt As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向右上转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 10
         mingdata(4) = vp
@@ -140,7 +140,7 @@ Public Class udpptzpd
     Sub cyouxia(ByVal camid As Integer, ByVal vp As Integer, ByVal vt As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '向右下转动
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 18
         mingdata(4) = vp
@@ -155,7 +155,7 @@ Public Class udpptzpd
     Sub bianjiaojia(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '变倍角加
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 64
         mingdata(4) = 0
@@ -170,7 +170,7 @@ Public Class udpptzpd
     Sub bianjiaojian(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '变倍角减
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 32
         mingdata(4) = 0
@@ -186,7 +186,7 @@ Public Class udpptzpd
     Sub jujiaojin(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '聚焦近
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 128
         mingdata(4) = 0
@@ -201,7 +201,7 @@ Public Class udpptzpd
     Sub jujiaoyuan(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '聚焦远
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         ' Focus far and both iris commands use byte 2 instead of byte 3, and the checksum covers
         ' either byte.
         mingdata(2) = 1
@@ -218,7 +218,7 @@ Public Class udpptzpd
     Sub guangquanda(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '光圈大
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 2
         mingdata(3) = 0
         mingdata(4) = 0
@@ -233,7 +233,7 @@ Public Class udpptzpd
     Sub guangquanxiao(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '光圈小
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 4
         mingdata(3) = 0
         mingdata(4) = 0
@@ -249,7 +249,7 @@ Public Class udpptzpd
     Sub diaoyuzhiwei(ByVal camid As Integer, ByVal biaohao As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '调用预置位
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         ' The preset number goes in byte 5 and must fit in one byte. Calling preset 10 on camera 1
         ' gives a checksum of 1 + 7 + 10 = 18.
@@ -266,7 +266,7 @@ Public Class udpptzpd
     Sub shezhiyuzhiwei(ByVal camid As Integer, ByVal biaohao As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '设置预置位
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 3
         mingdata(4) = 0
@@ -281,7 +281,7 @@ Public Class udpptzpd
     Sub shanchuyuzhiwei(ByVal camid As Integer, ByVal biaohao As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '删除预置位
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 5
         mingdata(4) = 0
@@ -296,7 +296,7 @@ Public Class udpptzpd
     Sub dakaifuzhu(ByVal camid As Integer, ByVal kaiguanhao As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '打开辅助开关
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 9
         mingdata(4) = 0
@@ -313,7 +313,7 @@ Public Class udpptzpd
     Sub guanbifuzhu(ByVal camid As Integer, ByVal kaiguanhao As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '关闭辅助开关
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 11
         mingdata(4) = 0
@@ -329,7 +329,7 @@ Public Class udpptzpd
     Sub cshuipingjiaodu(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '查询水平方位角度
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         ' This only sends the query, and no reply is read here.
         mingdata(3) = 81
@@ -346,7 +346,7 @@ Public Class udpptzpd
     Sub cchuizhijiaodu(ByVal camid As Integer, ByVal comm As System.Net.Sockets.Socket, ByVal tex As System.Windows.Forms.TextBox) '查询垂直方位角度
         Dim mingdata() As Byte = New Byte(6) {}
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 83
         mingdata(4) = 0
@@ -375,7 +375,7 @@ Public Class udpptzpd
 
         '*********************************
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 75
         mingdata(4) = hbiao
@@ -405,7 +405,7 @@ Public Class udpptzpd
         End If
         '*********************************
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 77
         mingdata(4) = hbiao
@@ -430,7 +430,7 @@ Public Class udpptzpd
 
         '*********************************
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 75
         mingdata(4) = hbiao
@@ -456,7 +456,7 @@ Public Class udpptzpd
         End If
         '*********************************
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 77
         mingdata(4) = hbiao
@@ -479,7 +479,7 @@ Public Class udpptzpd
 
         '*********************************
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 75
         mingdata(4) = hbiao
@@ -508,7 +508,7 @@ Public Class udpptzpd
 
         '*********************************
         mingdata(0) = 255
-        mingdata(1) = CByte(camid)
+        mingdata(1) = camid
         mingdata(2) = 0
         mingdata(3) = 77
         mingdata(4) = hbiao
